@@ -183,9 +183,6 @@ Public Class ExcelToXmlForm
         ' rebuilt before rows are matched.
         LoadConfigurations() ' Update filters before importing
 
-        ' Configure the EPPlus license
-        ExcelPackage.LicenseContext = LicenseContext.Commercial
-
         openFileDialog1.Multiselect = True ' Enabling multiple file selection
 
         If openFileDialog1.ShowDialog() = DialogResult.OK Then
