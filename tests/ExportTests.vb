@@ -11,12 +11,12 @@ Public Class ExportTests
     Private Function StartWithImportedRows() As ExcelToXmlForm
         ResetHome("NifDeclarante=500000000", "TipoEntidade=03", "Ano=2025", "Mes=3", "CodSF=1502", "CodActo=302", "Tipo=1", "filtro1=Mandatário")
         Dim form As ExcelToXmlForm = Start()
-        Import(form, WriteXlsx("tribunal.xlsx",
+        Click(form, "btnImport", Chosen(WriteXlsx("tribunal.xlsx",
             {"Nº 1/24", "2024-03-15", "100,50", "111111111", "Mandatário"},
             {"Nº 1/24", "2024-03-15", "20", "222222222", "Mandatário"},
             {"Nº 1/24", "2024-03-15", "30", "111111111", "Mandatário"},
             {"Nº 2/24", "2024-03-20", "-5", "333333333", "Mandatário"},
-            {"Nº 3/24", "2024-03-21", "1 234,56", "444444444", "Mandatário"}))
+            {"Nº 3/24", "2024-03-21", "1 234,56", "444444444", "Mandatário"})))
         Return form
     End Function
 

@@ -79,8 +79,8 @@ Friend Module Ui
         Return filePath
     End Function
 
-    ''' <summary>Imports the files through "Importar Excel", all chosen at once.</summary>
-    Public Sub Import(form As Form, ParamArray files As String())
-        Click(form, "btnImport", String.Join(" ", files.Select(Function(f) $"""{f}""")))
-    End Sub
+    ''' <summary>What a file dialog takes as its file name when several files are chosen at once.</summary>
+    Public Function Chosen(ParamArray files As String()) As String
+        Return String.Join(" ", files.Select(Function(f) $"""{f}"""))
+    End Function
 End Module
