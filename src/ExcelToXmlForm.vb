@@ -280,6 +280,8 @@ Public Class ExcelToXmlForm
 
         ' Create a dictionary to store tax payer entries by act number
         Dim actNumberToTaxPayerEntries As New Dictionary(Of String, HashSet(Of String))
+        ' The rows chosen for export, which alone go into the XML
+        Dim exportedRows As New List(Of DataGridViewRow)
 
         ' Iterate over each row in the DataGridView
         For Each dgRow As DataGridViewRow In DataGridView.Rows
@@ -307,10 +309,11 @@ Public Class ExcelToXmlForm
                         End If
 
                         ' Check if the tax payer designation is not already added for this act
-                        If Not actNumberToTaxPayerEntries(actNumber).Contains(taxPayerDesignation) AndAlso filters.Any(Function(f) String.Equals(f, dgRow.Cells("Designação Interveniente").Value?.ToString(), StringComparison.OrdinalIgnoreCase)) Then
+                        If Not actNumberToTaxPayerEntries(actNumber).Contains(taxPayerDesignation) AndAlso filters.Any(Function(f) String.Equals(f, dgRow.Cells("Designação Interveniente").Value?.ToString().Trim(), StringComparison.OrdinalIgnoreCase)) Then
                             shouldExport = True
 
                             actNumberToTaxPayerEntries(actNumber).Add(taxPayerDesignation)
+                            exportedRows.Add(dgRow)
                         End If
                     End If
                 End If
@@ -337,8 +340,8 @@ Public Class ExcelToXmlForm
             End If
         Next
 
-        ' Generate XML content from the DataGridView
-        Dim xmlContent As String = GetXmlFromDataGridView()
+        ' Generate XML content from the exported rows of the DataGridView
+        Dim xmlContent As String = GetXmlFromDataGridView(exportedRows)
 
         ' Validate the XML content against the XSD schema
         If Not ValidateXml(xmlContent) Then
@@ -371,7 +374,7 @@ Public Class ExcelToXmlForm
     End Sub
 
 
-    Private Function GetXmlFromDataGridView() As String
+    Private Function GetXmlFromDataGridView(ByVal exportedRows As List(Of DataGridViewRow)) As String
         ' Create a root element for the XML
         Dim root As New XElement("Modelo11",
         New XElement("NifDeclarante", txtNifDeclarante.Text),
@@ -384,15 +387,15 @@ Public Class ExcelToXmlForm
         ' Dictionary to group elements from DataGridView by "Número Processo" (Act number)
         Dim escrituraDict As New Dictionary(Of String, XElement)
 
-        ' Iterate over each row in the DataGridView
-        For Each dgRow As DataGridViewRow In DataGridView.Rows
+        ' Iterate over each exported row of the DataGridView
+        For Each dgRow As DataGridViewRow In exportedRows
             If Not dgRow.IsNewRow Then
                 ' Extract relevant values from the current row
                 Dim numeroProcesso As String = dgRow.Cells("Número Processo").Value?.ToString()
                 Dim dataDecisaoFinal As String = dgRow.Cells("Data Decisão Final").Value?.ToString()
                 Dim valorAcoesText As String = If(dgRow.Cells("Valor Acção").Value IsNot Nothing, dgRow.Cells("Valor Acção").Value.ToString(), "").Replace(ChrW(160), "").Replace(" ", "").Replace(",", ".")
                 Dim valorAcoes As Decimal = 0
-                Dim nifInterveniente As String = dgRow.Cells("NIF Interveniente").Value?.ToString()
+                Dim nifInterveniente As String = dgRow.Cells("NIF Interveniente").Value?.ToString().Trim()
 
                 ' Ensure the value is valid, non-negative
                 If Decimal.TryParse(valorAcoesText, NumberStyles.Any, CultureInfo.InvariantCulture, valorAcoes) AndAlso valorAcoes >= 0 Then
@@ -428,8 +431,10 @@ Public Class ExcelToXmlForm
             End If
         Next
 
-        ' Return the XML document as a string
-        Return New XDocument(New XDeclaration("1.0", "UTF-8", "yes"), root).ToString()
+        ' Return the XML document as a string. ToString leaves out the declaration, which names the
+        ' file's encoding, so it is written first.
+        Dim document As New XDocument(New XDeclaration("1.0", "ISO-8859-1", "yes"), root)
+        Return document.Declaration.ToString() & Environment.NewLine & document.ToString()
     End Function
     Private Function ValidateXml(ByVal xmlContent As String) As Boolean
         Dim xsdPath As String = Path.Combine(Application.StartupPath, "Modelo11.xsd")
@@ -557,7 +562,7 @@ Public Class ExcelToXmlForm
         lblTotalRowsDataGridView1.Text = $"VALORES NÃO EXPORTADOS: {DataGridView2.RowCount - If(DataGridView2.AllowUserToAddRows, 1, 0)}"
 
         ' Update the label for DataGridView3 with the total number of rows
-        lblTotalRowsDataGridView2.Text = $"VALORES EXPORTADOS: {DataGridView3.RowCount - If(DataGridView2.AllowUserToAddRows, 1, 0)}"
+        lblTotalRowsDataGridView2.Text = $"VALORES EXPORTADOS: {DataGridView3.RowCount - If(DataGridView3.AllowUserToAddRows, 1, 0)}"
     End Sub
     Private Sub ReprocessAllRows()
         ' Clear current rows in DataGridView1

@@ -39,6 +39,7 @@ Public Class ExportTests
         Assert.Equal("--03", xml.Element("Mes").Value)
         Assert.Equal({"Nº 1/24", "Nº 3/24"}, xml.Elements("Escritura").Select(Function(e) e.Element("Numero").Value))
         Assert.Equal({"100.50", "1234.56"}, xml.Descendants("Valor").Select(Function(e) e.Value))
+        Assert.Equal({"111111111", "222222222", "444444444"}, xml.Descendants("Nif").Select(Function(e) e.Value))
         Assert.Contains("CodSF=1503", File.ReadAllLines(ConfigPath))
     End Sub
 
