@@ -270,12 +270,12 @@ Public Class ExcelToXmlForm
             Directory.CreateDirectory(xmlFolderPath)
         End If
 
-        ' Create a new DataTable to store exported values
+        ' Create the DataTables that store the non-exported and the exported values
         Dim nonExportedTable As New DataTable()
-        Dim dataTable2 As New DataTable()
+        Dim exportedTable As New DataTable()
         For Each column As DataGridViewColumn In DataGridView.Columns
             nonExportedTable.Columns.Add(column.HeaderText)
-            dataTable2.Columns.Add(column.HeaderText)
+            exportedTable.Columns.Add(column.HeaderText)
         Next
 
         ' Create a dictionary to store tax payer entries by act number
@@ -289,10 +289,10 @@ Public Class ExcelToXmlForm
                 Dim shouldExport As Boolean = False
                 ' Cells by name throws if the grid lacks this column, or any of the other columns
                 ' named below, and the whole export stops.
-                Dim taxPayerDesignation As String = dgRow.Cells("NIF Interveniente").Value?.ToString().Trim()
+                Dim taxPayerNif As String = dgRow.Cells("NIF Interveniente").Value?.ToString().Trim()
 
-                ' Ensure the tax payer designation is a 9-digit number and not just whitespace or empty
-                If Regex.IsMatch(taxPayerDesignation, "^\d{9}$") Then
+                ' Ensure the tax payer NIF is a 9-digit number and not just whitespace or empty
+                If Regex.IsMatch(taxPayerNif, "^\d{9}$") Then
                     ' Removes non-breaking and plain spaces and turns a comma into a dot. Example:
                     ' "1 234,56" becomes "1234.56" and parses as 1234.56, while "1.234,56" becomes
                     ' "1.234.56", fails to parse, and sends the row to the non-exported table. A
@@ -308,11 +308,11 @@ Public Class ExcelToXmlForm
                             actNumberToTaxPayerEntries(actNumber) = New HashSet(Of String)()
                         End If
 
-                        ' Check if the tax payer designation is not already added for this act
-                        If Not actNumberToTaxPayerEntries(actNumber).Contains(taxPayerDesignation) AndAlso filters.Any(Function(f) String.Equals(f, dgRow.Cells("Designação Interveniente").Value?.ToString().Trim(), StringComparison.OrdinalIgnoreCase)) Then
+                        ' Check if the tax payer NIF is not already added for this act
+                        If Not actNumberToTaxPayerEntries(actNumber).Contains(taxPayerNif) AndAlso filters.Any(Function(f) String.Equals(f, dgRow.Cells("Designação Interveniente").Value?.ToString().Trim(), StringComparison.OrdinalIgnoreCase)) Then
                             shouldExport = True
 
-                            actNumberToTaxPayerEntries(actNumber).Add(taxPayerDesignation)
+                            actNumberToTaxPayerEntries(actNumber).Add(taxPayerNif)
                             exportedRows.Add(dgRow)
                         End If
                     End If
@@ -321,7 +321,7 @@ Public Class ExcelToXmlForm
                 ' Create a new row for the DataTable
                 Dim newRow As DataRow
                 If shouldExport Then
-                    newRow = dataTable2.NewRow()
+                    newRow = exportedTable.NewRow()
                 Else
                     newRow = nonExportedTable.NewRow()
                 End If
@@ -333,7 +333,7 @@ Public Class ExcelToXmlForm
 
                 ' Add the new row to the appropriate DataTable
                 If shouldExport Then
-                    dataTable2.Rows.Add(newRow)
+                    exportedTable.Rows.Add(newRow)
                 Else
                     nonExportedTable.Rows.Add(newRow)
                 End If
@@ -368,7 +368,7 @@ Public Class ExcelToXmlForm
         End Try
         ' The grids are updated even when writing the file failed.
         DataGridView2.DataSource = nonExportedTable
-        DataGridView3.DataSource = dataTable2
+        DataGridView3.DataSource = exportedTable
         SaveConfigurations() ' Save configurations after exporting
         UpdateTotalRowsLabels() ' Update total rows labels
     End Sub
