@@ -186,11 +186,11 @@ Public Class ExcelToXmlForm
         openFileDialog1.Multiselect = True ' Enabling multiple file selection
 
         If openFileDialog1.ShowDialog() = DialogResult.OK Then
-            ' True here means the grid already holds a table. Its columns are kept and new rows
+            ' True when the grid already holds a table. Its columns are kept and new rows
             ' are appended, so every later file is read by position against the first file's
             ' header layout.
-            Dim isFirstFile As Boolean = DataGridView.DataSource IsNot Nothing
-            Dim importTable As DataTable = If(isFirstFile, TryCast(DataGridView.DataSource, DataTable), New DataTable())
+            Dim hasColumns As Boolean = DataGridView.DataSource IsNot Nothing
+            Dim importTable As DataTable = If(hasColumns, TryCast(DataGridView.DataSource, DataTable), New DataTable())
 
             For Each excelFile As String In openFileDialog1.FileNames
                 Try
@@ -199,12 +199,12 @@ Public Class ExcelToXmlForm
                         ' starts at row 2.
                         Dim worksheet As ExcelWorksheet = package.Workbook.Worksheets.First()
 
-                        ' Add columns to DataTable if it's the first file or if it's a new DataTable
-                        If Not isFirstFile Then
+                        ' Add columns to the DataTable if it has none yet
+                        If Not hasColumns Then
                             For col As Integer = 1 To worksheet.Dimension.End.Column
                                 importTable.Columns.Add(worksheet.Cells(1, col).Text)
                             Next
-                            isFirstFile = True ' Update to avoid re-adding columns for subsequent files
+                            hasColumns = True ' Update to avoid re-adding columns for subsequent files
                         End If
 
                         ' Find the index of the "Designação Interveniente" column
