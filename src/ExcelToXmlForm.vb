@@ -565,14 +565,14 @@ Public Class ExcelToXmlForm
         lblTotalRowsDataGridView2.Text = $"VALORES EXPORTADOS: {DataGridView3.RowCount - If(DataGridView3.AllowUserToAddRows, 1, 0)}"
     End Sub
     Private Sub ReprocessAllRows()
-        ' Clear current rows in DataGridView1
+        ' Clear current rows in DataGridView
         If TypeOf DataGridView.DataSource Is DataTable Then
             ' The cleared table is the same object reused as mergedTable below, so its columns are
             ' kept.
             DirectCast(DataGridView.DataSource, DataTable).Rows.Clear()
         End If
 
-        ' Get or create the DataTable in DataGridView1
+        ' Get or create the DataTable in DataGridView
         Dim mergedTable As DataTable = DirectCast(If(DataGridView.DataSource, New DataTable()), DataTable)
 
         ' Add rows from both DataGridView2 and DataGridView3 to mergedTable
@@ -587,7 +587,7 @@ Public Class ExcelToXmlForm
             DirectCast(DataGridView3.DataSource, DataTable).Rows.Clear()
         End If
 
-        ' Set the updated DataTable as the data source for DataGridView1
+        ' Set the updated DataTable as the data source for DataGridView
         DataGridView.DataSource = mergedTable
 
         ' Update the total rows labels
