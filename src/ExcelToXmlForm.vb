@@ -125,7 +125,7 @@ Public Class ExcelToXmlForm
                             txtTipo.Text = parts(1)
                         Case Else
                             ' Load filters
-                            If parts(0).Trim().StartsWith("filtro") Then
+                            If key.StartsWith("filtro") Then
                                 filters.Add(parts(1).Trim())
                             End If
                     End Select
